@@ -14,7 +14,7 @@ Public Class bug
 
     Private Sub report()
         Dim msg As New MailMessage()
-        Dim smtp As New SmtpClient("smtp.gmail.com")
+        Dim smtp As New SmtpClient(System.Configuration.ConfigurationManager.AppSettings("SmtpHost"))
 
         msg.From = New MailAddress("bugreporter@mail.example")
         msg.To.Add("developer@mail.example")

@@ -1,0 +1,8 @@
+Public Class Form1
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        Me.Hide()
+        bug.Show()
+    End Sub
+
+End Class
