@@ -2,13 +2,12 @@
 # STARTTLS with a self-signed certificate for localhost that Mono is made to trust, and AUTH LOGIN
 # or PLAIN for one user and password. Each accepted message is stored in FOLDER and printed.
 # The work is done by Debian's python3-aiosmtpd; run it with /usr/bin/python3.
-# Usage: /usr/bin/python3 stubs/smtp_server.py USER PASSWORD FOLDER [PORT]
+# Usage: /usr/bin/python3 stubs/smtp_server.py USER PASSWORD FOLDER
 import os, ssl, subprocess, sys, threading, time
 from aiosmtpd.controller import Controller
 from aiosmtpd.smtp import AuthResult
 
 user, password, folder = sys.argv[1:4]
-port = int(sys.argv[4]) if len(sys.argv) > 4 else 587
 here = os.path.dirname(os.path.abspath(__file__))
 cert, key = os.path.join(here, "localhost.pem"), os.path.join(here, "localhost.key")
 if not os.path.exists(cert):
@@ -40,7 +39,7 @@ class Store:
 
 
 os.makedirs(folder, exist_ok=True)
-Controller(Store(), hostname="127.0.0.1", port=port, tls_context=context, require_starttls=True,
+Controller(Store(), hostname="127.0.0.1", port=587, tls_context=context, require_starttls=True,
            authenticator=authenticate, auth_require_tls=True).start()
-print("listening on 127.0.0.1:%d" % port, flush=True)
+print("listening on 127.0.0.1:587", flush=True)
 threading.Event().wait()
