@@ -23,7 +23,7 @@ Public Class bug
 
         ' Port 587 with EnableSsl starts plain and upgrades through STARTTLS.
         smtp.Port = 587
-        smtp.Credentials = New System.Net.NetworkCredential("bugreporter", "YOUR_SMTP_PASSWORD")
+        smtp.Credentials = New System.Net.NetworkCredential("bugreporter", System.Configuration.ConfigurationManager.AppSettings("SmtpPassword"))
         smtp.EnableSsl = True
         Try
             smtp.Send(msg)
@@ -32,6 +32,9 @@ Public Class bug
         Catch ex As SmtpException
             ' Only an SmtpException shows the failure text; other exceptions are not caught here.
             dispose_label()
+        Finally
+            msg.Dispose()
+            smtp.Dispose()
         End Try
     End Sub
 

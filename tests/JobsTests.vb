@@ -24,7 +24,7 @@ Public Class JobsTests
     Public Sub ReportSendsTheMailAndShowsGreen()
         Dim folder = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
         Dim server = Process.Start(New ProcessStartInfo("/usr/bin/python3",
-            String.Format("""{0}"" bugreporter YOUR_SMTP_PASSWORD ""{1}""",
+            String.Format("""{0}"" bugreporter test-password ""{1}""",
                 Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../stubs/smtp_server.py"), folder)) With {.UseShellExecute = False})
         Try
             Dim deadline = Date.Now.AddSeconds(30)
