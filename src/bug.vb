@@ -2,7 +2,7 @@ Imports System.Net.Mail
 
 Public Class bug
 
-    Private Sub dispose_label()
+    Private Sub set_error_label()
         Label4.ForeColor = Color.Red
         Label4.Text = "Greška nije prijavljena!"
     End Sub
@@ -31,7 +31,7 @@ Public Class bug
 
         Catch ex As SmtpException
             ' Only an SmtpException shows the failure text; other exceptions are not caught here.
-            dispose_label()
+            set_error_label()
         Finally
             msg.Dispose()
             smtp.Dispose()
